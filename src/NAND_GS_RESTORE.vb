@@ -34,15 +34,13 @@ Public Class NAND_GS_RESTORE
         'first lets check that the titles.txt file is present
 
         Dim fi As FileInfo
-        ' The title list is read from the current directory, which may differ from the folder the
-        ' executable is in.
-        fi = New FileInfo(Directory.GetCurrentDirectory & "\titles.txt")
+        fi = New FileInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "titles.txt"))
         If fi.Exists = False Then
             MsgBox("You are missing 'titles.txt'. Is is not possible to continue. Please locate 'titles.txt' and place in the same folder as this application.", MsgBoxStyle.Critical)
             Me.Close()
         Else
 
-            Dim filePath As String = Directory.GetCurrentDirectory & "\titles.txt"
+            Dim filePath As String = fi.FullName
             Dim objReader As New StreamReader(filePath)
             Dim sLine As String = ""
 
