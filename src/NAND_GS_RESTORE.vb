@@ -75,7 +75,7 @@ Public Class NAND_GS_RESTORE
             ' Any error in a line, such as a missing second field, jumps to nextone so the loop
             ' goes on.
             On Error GoTo nextone
-            aryTextFile = arrText(intCount).Split(",")
+            aryTextFile = item.Split(",")
             ' Only the first four characters of the first field are compared with the decoded ID.
             ' A folder can add several entries, one per matching line.
             If aryTextFile(0).Length > 4 Then
@@ -86,6 +86,8 @@ Public Class NAND_GS_RESTORE
                 intCount = intCount + 1
             End If
 nextone:
+            ' Ends the handling of the error, so that an error in a later line jumps here too.
+            On Error GoTo -1
         Next item
 
     End Sub
@@ -335,7 +337,7 @@ nextone:
             ' Scans only when both lists are empty, so pressing again does not add duplicates.
             If listboxSaves.Items.Count = 0 And listboxRestore.Items.Count = 0 Then
                 'lets datamine for folders, probable folders will be might be folder names? (numbers, 484142XX)rev113+
-                folders = IO.Directory.GetDirectories(strNAND_dir & "\title\" & strSaveFolder & "\")
+                folders = IO.Directory.GetDirectories(strNAND_dir & "\title\" & strSaveFolder)
                 listboxSaves.ClearSelected()
                 For Each folder In folders
                     ProgressBar1.Step = 1
