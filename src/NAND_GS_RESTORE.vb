@@ -358,13 +358,13 @@ nextone:
         For Each item In listboxSaves.SelectedItems
             listboxRestore.Items.Add(item)
             Do While listboxRestore.SelectedItems.Count <> 0
-                listboxRestore.Items.Remove(listboxRestore.SelectedItems.Item(0))
+                listboxRestore.Items.RemoveAt(listboxRestore.SelectedIndices(listboxRestore.SelectedIndices.Count - 1))
             Loop
         Next item
         ' Selected items cannot be removed during the For Each above, so they are removed from
-        ' index 0 until none remain.
+        ' the last one back, which leaves the others selected, until none remain.
         Do While listboxSaves.SelectedItems.Count <> 0
-            listboxSaves.Items.Remove(listboxSaves.SelectedItems.Item(0))
+            listboxSaves.Items.RemoveAt(listboxSaves.SelectedIndices(listboxSaves.SelectedIndices.Count - 1))
         Loop
 
     End Sub
@@ -375,7 +375,7 @@ nextone:
             listboxSaves.Items.Add(item)
         Next item
         Do While listboxRestore.SelectedItems.Count <> 0
-            listboxRestore.Items.Remove(listboxRestore.SelectedItems.Item(0))
+            listboxRestore.Items.RemoveAt(listboxRestore.SelectedIndices(listboxRestore.SelectedIndices.Count - 1))
         Loop
     End Sub
 
