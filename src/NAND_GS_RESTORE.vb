@@ -121,6 +121,15 @@ nextone:
 
     End Function
 
+    ''' <summary>
+    ''' The save's title folder in the dump, named as the dump names it, which may be in lower case;
+    ''' Nothing when the dump has none.
+    ''' </summary>
+    Private Function TitleFolder() As String
+        Dim strTitles As String = strNAND_dir & "\title\" & strSaveFolder
+        Return Array.Find(Directory.GetDirectories(strTitles), Function(f) Path.GetFileName(f).ToUpper = strRestore)
+    End Function
+
     Public Sub CreateFolder()
 
         Dim objFS As FileStream
@@ -133,14 +142,16 @@ nextone:
         Dim Abyte As Integer
         Dim w As BinaryWriter
         Dim asciiEnc As ASCIIEncoding
-        dirData = New DirectoryInfo(strNAND_dir & "\title\" & strSaveFolder & "\" & strRestore & "\data")
-        dirNoCopy = New DirectoryInfo(strNAND_dir & "\title\" & strSaveFolder & "\" & strRestore & "\data\nocopy")
-        dirContent = New DirectoryInfo(strNAND_dir & "\title\" & strSaveFolder & "\" & strRestore & "\content")
 
         Abyte = 0
         ' Errors from here on are skipped. When the nocopy folder is absent, GetFiles fails, and
         ' its loop is guarded by dirNoCopy.Exists.
         On Error Resume Next
+        Dim strTitle As String = strNAND_dir & "\title\" & strSaveFolder & "\" & strRestore
+        strTitle = If(TitleFolder(), strTitle)
+        dirData = New DirectoryInfo(strTitle & "\data")
+        dirNoCopy = New DirectoryInfo(strTitle & "\data\nocopy")
+        dirContent = New DirectoryInfo(strTitle & "\content")
         Dim newfilepath As String
 
         objFS = Nothing
@@ -150,8 +161,8 @@ nextone:
         IO.Directory.CreateDirectory(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore)
         newfilepath = strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore
         folders = IO.Directory.GetDirectories(strNAND_dir & "\title\" & strSaveFolder)
-        folderfiles = IO.Directory.GetFiles(strNAND_dir & "\title\" & strSaveFolder & "\" & strRestore & "\data")
-        nocopyfiles = IO.Directory.GetFiles(strNAND_dir & "\title\" & strSaveFolder & "\" & strRestore & "\data\nocopy")
+        folderfiles = IO.Directory.GetFiles(strTitle & "\data")
+        nocopyfiles = IO.Directory.GetFiles(strTitle & "\data\nocopy")
 
         'create the index file
         objFS = New FileStream(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & "index.sgmgx", FileMode.OpenOrCreate, FileAccess.Write)

@@ -44,10 +44,7 @@ Public Class JobTests
     Public Sub Destination_dialog_path_gets_its_separator()
         Using s As New Session(Titles)
             s.Save("00010000", Galaxy, "banner.bin")
-            s.Control(Of TextBox)("txtboxNAND").Text = s.Dump
-            s.Click("pbGetSaves")
-            s.Click("pbSavesSelect")
-            s.Click("pbAdd")
+            s.ChooseAll()
             s.Click("btnSaves", s.Destination)
             Assert.Equal(s.Destination, s.Control(Of TextBox)("txtboxSaves").Text)
             s.Click("pbCreate")
@@ -116,10 +113,7 @@ Public Class JobTests
     Public Sub Create_copies_the_save_with_its_nocopy_files_and_index()
         Using s As New Session(Titles)
             s.Save("00010000", Galaxy, "banner.bin", Path.Combine("nocopy", "extra.bin"))
-            s.Control(Of TextBox)("txtboxNAND").Text = s.Dump
-            s.Click("pbGetSaves")
-            s.Click("pbSavesSelect")
-            s.Click("pbAdd")
+            s.ChooseAll()
             s.Click("btnSaves", s.Destination)
             s.Click("pbCreate")
             Dim target = Path.Combine(s.Destination, "gamesaves", "00010000524D4745")

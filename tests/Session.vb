@@ -38,6 +38,14 @@ Public Class Session
         Next
     End Sub
 
+    ''' <summary>Types the dump's path, lists its saves and moves them all to the restore list.</summary>
+    Public Sub ChooseAll()
+        Control(Of TextBox)("txtboxNAND").Text = Dump
+        Click("pbGetSaves")
+        Click("pbSavesSelect")
+        Click("pbAdd")
+    End Sub
+
     Public Function Control(Of T As Control)(name As String) As T
         Return CType(Form.Controls.Find(name, True).Single(), T)
     End Function
