@@ -1,8 +1,6 @@
 ''' <summary>Faults in the rules that the jobs rest on.</summary>
 Public Class FaultTests
 
-    Const Titles As String = "RMGE01,Super Mario Galaxy" & vbLf & "RFNE01,Wii Fit" & vbLf
-
     <Fact>
     Public Sub Get_Saves_reads_every_title_line_past_blank_and_malformed_ones()
         Dim titles = String.Join(vbLf, "RMGE01,Super Mario Galaxy", "", "RMG", "RSBE02", "RSBE03", "RSBE01,Super Smash Bros. Brawl")
@@ -17,7 +15,7 @@ Public Class FaultTests
 
     <Fact>
     Public Sub Create_of_channel_saves_writes_no_index_and_takes_upper_case_folders()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             s.Save("00010004", "52464E45", "banner.bin")
             s.Control(Of RadioButton)("radChannel").Checked = True
             s.ChooseAll()
@@ -30,7 +28,7 @@ Public Class FaultTests
 
     <Fact>
     Public Sub Create_refuses_without_destination_and_over_an_existing_gamesaves()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             s.Save("00010000", "524d4745", "banner.bin")
             s.ChooseAll()
             Assert.Equal("Please select a destination", s.Click("pbCreate"))

@@ -1,14 +1,13 @@
 ''' <summary>One test a job of the main form, in the order of ../shared/jobs.md.</summary>
 Public Class JobTests
 
-    Const Titles As String = "RMGE01,Super Mario Galaxy" & vbLf & "RFNE01,Wii Fit" & vbLf
     ' Title folders are named in lower-case hex in a dump: RMGE and RFNE.
     Const Galaxy As String = "524d4745"
     Const Fit As String = "52464e45"
 
     <Fact>
     Public Sub Start_opens_the_window_with_its_art_and_reads_titles_beside_the_program()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             Assert.True(s.Form.Visible)
             Assert.NotNull(s.Control(Of Panel)("Panel1").BackgroundImage)
             Assert.NotNull(s.Control(Of Panel)("Panel2").BackgroundImage)
@@ -30,7 +29,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Dump_folder_dialog_takes_a_dump_and_refuses_a_folder_without_channel_titles()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             Dim box = s.Control(Of TextBox)("txtboxNAND")
             Assert.Null(s.Click("bntNAND", s.Dump))
             Assert.Equal(s.Dump, box.Text)
@@ -42,7 +41,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Destination_dialog_path_gets_its_separator()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             s.Save("00010000", Galaxy, "banner.bin")
             s.ChooseAll()
             s.Click("btnSaves", s.Destination)
@@ -54,7 +53,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Get_Saves_lists_normal_and_channel_saves_by_title()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             Assert.Equal("Please select the path to your NAND dumb", s.Click("pbGetSaves"))
             s.Save("00010000", Galaxy, "banner.bin")
             s.Save("00010004", Fit, "banner.bin")
@@ -71,7 +70,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Moving_saves_between_the_lists_takes_every_selected_one()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             s.Save("00010000", Galaxy, "banner.bin")
             s.Save("00010000", "52464e45", "banner.bin")
             s.Control(Of TextBox)("txtboxNAND").Text = s.Dump
@@ -91,7 +90,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Select_All_and_Clear_Selection_work_on_each_list()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             Dim saves = s.Control(Of ListBox)("listboxSaves")
             Dim restore = s.Control(Of ListBox)("listboxRestore")
             saves.Items.AddRange({"a", "b"})
@@ -111,7 +110,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Create_copies_the_save_with_its_nocopy_files_and_index()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             s.Save("00010000", Galaxy, "banner.bin", Path.Combine("nocopy", "extra.bin"))
             s.ChooseAll()
             s.Click("btnSaves", s.Destination)
@@ -128,7 +127,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Save_options_switch_the_manager_options()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             Dim rev113 = s.Control(Of RadioButton)("rad113")
             s.Control(Of RadioButton)("radChannel").Checked = True
             Assert.False(rev113.Enabled)
@@ -140,7 +139,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub File_Exit_closes_the_program()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             Dim file = CType(s.Form.MainMenuStrip.Items(0), ToolStripMenuItem)
             file.DropDownItems("ExitToolStripMenuItem").PerformClick()
             Assert.True(s.Form.IsDisposed)
@@ -149,7 +148,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Help_About_shows_the_about_box()
-        Using s As New Session(Titles)
+        Using s As New Session(Session.Titles)
             Dim help = CType(s.Form.MainMenuStrip.Items(1), ToolStripMenuItem)
             Assert.StartsWith("NAND Gamesave Restore v1.0", s.Answer(AddressOf help.DropDownItems("AboutToolStripMenuItem").PerformClick))
         End Using

@@ -8,18 +8,20 @@
 Public Class Session
     Implements IDisposable
 
+    Public Const Titles As String = "RMGE01,Super Mario Galaxy" & vbLf & "RFNE01,Wii Fit" & vbLf
+
     Public ReadOnly Form As New NAND_GS_RESTORE
     Public ReadOnly Dump As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Public ReadOnly Destination As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    ReadOnly titles As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "titles.txt")
-    ReadOnly shipped As String = File.ReadAllText(titles)
+    ReadOnly titlesFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "titles.txt")
+    ReadOnly shipped As String = File.ReadAllText(titlesFile)
     ReadOnly startFolder As String = Directory.GetCurrentDirectory()
 
     Public Sub New(titleLines As String, Optional showForm As Boolean = True)
         Directory.CreateDirectory(Path.Combine(Dump, "title", "00010004"))
         Directory.CreateDirectory(Destination)
-        File.Delete(titles)
-        If titleLines IsNot Nothing Then File.WriteAllText(titles, titleLines)
+        File.Delete(titlesFile)
+        If titleLines IsNot Nothing Then File.WriteAllText(titlesFile, titleLines)
         Directory.SetCurrentDirectory(Path.GetTempPath())
         Try
             If showForm Then Assert.Null(Answer(AddressOf Form.Show))
@@ -101,7 +103,7 @@ Public Class Session
     Public Sub Dispose() Implements IDisposable.Dispose
         Form.Dispose()
         Directory.SetCurrentDirectory(startFolder)
-        File.WriteAllText(titles, shipped)
+        File.WriteAllText(titlesFile, shipped)
         Directory.Delete(Dump, True)
         Directory.Delete(Destination, True)
     End Sub
