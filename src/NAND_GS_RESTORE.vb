@@ -147,6 +147,8 @@ nextone:
         ' Errors from here on are skipped. When the nocopy folder is absent, GetFiles fails, and
         ' its loop is guarded by dirNoCopy.Exists.
         On Error Resume Next
+        ' The paths into the dump take its own name for the title folder; without one (or without
+        ' the type folder, whose error is skipped) they keep the name StrToHex gives.
         Dim strTitle As String = strNAND_dir & "\title\" & strSaveFolder & "\" & strRestore
         strTitle = If(TitleFolder(), strTitle)
         dirData = New DirectoryInfo(strTitle & "\data")
