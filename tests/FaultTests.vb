@@ -7,8 +7,7 @@ Public Class FaultTests
         Using s As New Session(titles)
             s.Save("00010000", "524d4745", "banner.bin")
             s.Save("00010000", "52534245", "banner.bin")
-            s.Control(Of TextBox)("txtboxNAND").Text = s.Dump
-            s.Click("pbGetSaves")
+            s.GetSaves()
             Assert.Equal({"RMGE01 - Super Mario Galaxy", "RSBE01 - Super Smash Bros. Brawl"}, s.Items("listboxSaves").OrderBy(Function(i) i))
         End Using
     End Sub

@@ -13,8 +13,7 @@ Public Class JobTests
             Assert.NotNull(s.Control(Of Panel)("Panel2").BackgroundImage)
             Assert.NotNull(s.Form.Icon)
             s.Save("00010000", Galaxy, "banner.bin")
-            s.Control(Of TextBox)("txtboxNAND").Text = s.Dump
-            s.Click("pbGetSaves")
+            s.GetSaves()
             Assert.Equal({"RMGE01 - Super Mario Galaxy"}, s.Items("listboxSaves"))
         End Using
     End Sub
@@ -58,8 +57,7 @@ Public Class JobTests
             s.Save("00010000", Galaxy, "banner.bin")
             s.Save("00010004", Fit, "banner.bin")
             s.Save("00010000", "41424344", "banner.bin")
-            s.Control(Of TextBox)("txtboxNAND").Text = s.Dump
-            s.Click("pbGetSaves")
+            s.GetSaves()
             Assert.Equal({"RMGE01 - Super Mario Galaxy"}, s.Items("listboxSaves"))
             s.Control(Of ListBox)("listboxSaves").Items.Clear()
             s.Control(Of RadioButton)("radChannel").Checked = True
@@ -73,8 +71,7 @@ Public Class JobTests
         Using s As New Session(Session.Titles)
             s.Save("00010000", Galaxy, "banner.bin")
             s.Save("00010000", "52464e45", "banner.bin")
-            s.Control(Of TextBox)("txtboxNAND").Text = s.Dump
-            s.Click("pbGetSaves")
+            s.GetSaves()
             Dim listed = s.Items("listboxSaves")
             Assert.Equal(2, listed.Length)
             s.Click("pbSavesSelect")

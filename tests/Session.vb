@@ -40,10 +40,15 @@ Public Class Session
         Next
     End Sub
 
-    ''' <summary>Types the dump's path, lists its saves and moves them all to the restore list.</summary>
-    Public Sub ChooseAll()
+    ''' <summary>Types the dump's path and lists its saves.</summary>
+    Public Sub GetSaves()
         Control(Of TextBox)("txtboxNAND").Text = Dump
         Click("pbGetSaves")
+    End Sub
+
+    ''' <summary>Lists the dump's saves and moves them all to the restore list.</summary>
+    Public Sub ChooseAll()
+        GetSaves()
         Click("pbSavesSelect")
         Click("pbAdd")
     End Sub
