@@ -144,8 +144,8 @@ nextone:
         Dim asciiEnc As ASCIIEncoding
 
         Abyte = 0
-        ' Errors from here on are skipped. When the nocopy folder is absent, GetFiles fails, and
-        ' its loop is guarded by dirNoCopy.Exists.
+        ' Errors are skipped up to the listing of the dump's files. When the nocopy folder is
+        ' absent, GetFiles fails, and its loop is guarded by dirNoCopy.Exists.
         On Error Resume Next
         ' The paths into the dump take its own name for the title folder; without one (or without
         ' the type folder, whose error is skipped) they keep the name StrToHex gives.
@@ -165,6 +165,9 @@ nextone:
         folders = IO.Directory.GetDirectories(strNAND_dir & "\title\" & strSaveFolder)
         folderfiles = IO.Directory.GetFiles(strTitle & "\data")
         nocopyfiles = IO.Directory.GetFiles(strTitle & "\data\nocopy")
+        ' From here on an error, such as a failed copy or a target folder that could not be made
+        ' (the index file then fails to open), stops this save and is reported.
+        On Error GoTo failed
 
         'create the index file
         objFS = New FileStream(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & "index.sgmgx", FileMode.OpenOrCreate, FileAccess.Write)
@@ -224,6 +227,11 @@ nextone:
         If IO.File.Exists(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & "index.sgmgx") And rad113.Checked = False Then
             IO.File.Delete(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & "index.sgmgx")
         End If
+
+        Exit Sub
+failed:
+        If objFS IsNot Nothing Then objFS.Close()
+        MsgBox("Could not restore '" & strSaveFolder & strRestore & "': " & Err.Description, MsgBoxStyle.Critical)
 
 
     End Sub

@@ -26,7 +26,7 @@ Public Class FaultTests
     End Sub
 
     <Fact>
-    Public Sub Create_refuses_without_destination_and_over_an_existing_gamesaves()
+    Public Sub Create_refuses_without_destination_and_over_an_existing_gamesaves_and_reports_a_failed_write()
         Using s As New Session(Session.Titles)
             s.Save("00010000", "524d4745", "banner.bin")
             s.ChooseAll()
@@ -36,6 +36,10 @@ Public Class FaultTests
             Assert.StartsWith("'gamesaves' Folder already exists", s.Click("pbCreate"))
             Assert.Empty(gamesaves.GetFileSystemInfos())
             Assert.Single(s.Items("listboxRestore"))
+            Dim notFolder = Path.Combine(s.Destination, "file")
+            File.WriteAllText(notFolder, "")
+            s.Control(Of TextBox)("txtboxSaves").Text = notFolder & Path.DirectorySeparatorChar
+            Assert.StartsWith("Could not restore '00010000524D4745'", s.Click("pbCreate"))
         End Using
     End Sub
 
