@@ -378,8 +378,9 @@ failed:
         Dim item
         For Each item In listboxSaves.SelectedItems
             listboxRestore.Items.Add(item)
+            ' Entries already in the restore list stay there; only their selection is cleared.
             Do While listboxRestore.SelectedItems.Count <> 0
-                listboxRestore.Items.RemoveAt(listboxRestore.SelectedIndices(listboxRestore.SelectedIndices.Count - 1))
+                listboxRestore.SetSelected(listboxRestore.SelectedIndices(listboxRestore.SelectedIndices.Count - 1), False)
             Loop
         Next item
         ' Selected items cannot be removed during the For Each above, so they are removed from
