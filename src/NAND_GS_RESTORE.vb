@@ -183,7 +183,7 @@ nextone:
                 ' remains.
                 newfile1 = newfile1.Remove(0, strNAND_dir.Length + 30)
                 fiFile = New FileInfo(newfile1)
-                If IO.File.Exists(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & newfile1) = False Then
+                If IO.File.Exists(newfilepath & "\" & newfile1) = False Then
                     IO.File.Copy(newfile2, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & fiFile.ToString)
                     If rad113.Checked = True Then
                         ' Each index entry is the source path with the dump root cut off,
@@ -209,7 +209,7 @@ nextone:
                 ' 37 adds the 7 characters of "nocopy\" to the 30 above.
                 newfile1 = newfile1.Remove(0, strNAND_dir.Length + 37)
                 fiFile = New FileInfo(newfile1)
-                If IO.File.Exists(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy\" & newfile1) = False Then
+                If IO.File.Exists(newfilepath & "\nocopy\" & newfile1) = False Then
                     ' The nocopy subfolder is created only when there is a file to put in it.
                     IO.Directory.CreateDirectory(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy")
                     IO.File.Copy(newfile2, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy\" & fiFile.ToString)
