@@ -240,7 +240,7 @@ failed:
 
 
     End Sub
-    Private Sub GetFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbCreate.Click
+    Private Sub pbCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pbCreate.Click
         'begin process of restoring files
 
         Dim gamesavesFolder As DirectoryInfo
@@ -278,7 +278,7 @@ failed:
 
     End Sub
 
-    Public Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntNAND.Click
+    Public Sub bntNAND_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntNAND.Click
 
 
         Dim objFolder As System.IO.DirectoryInfo
@@ -419,7 +419,7 @@ failed:
         listboxSaves.ClearSelected()
     End Sub
 
-    Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles pbRestoreClear.Click
+    Private Sub pbRestoreClear_Click(sender As System.Object, e As System.EventArgs) Handles pbRestoreClear.Click
         listboxRestore.ClearSelected()
     End Sub
 
