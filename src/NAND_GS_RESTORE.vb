@@ -11,7 +11,6 @@ Public Class NAND_GS_RESTORE
     Dim folders() As String
     Dim folder As String
     Dim File As String
-    Dim GameFolder As String
     Dim strGameFolder As String
     Dim newfile1 As String
     Dim newfile2 As String
@@ -40,8 +39,7 @@ Public Class NAND_GS_RESTORE
             Me.Close()
         Else
 
-            Dim filePath As String = fi.FullName
-            Dim objReader As New StreamReader(filePath)
+            Dim objReader As New StreamReader(fi.FullName)
             Dim sLine As String = ""
 
             Do
@@ -177,18 +175,15 @@ nextone:
             Abyte = 0
             For Each proc In folderfiles
                 Dim newfile1 As String = proc
-                Dim newfile2 As String = proc
-                Dim fiFile As FileInfo
                 ' 30 is the length of "\title\XXXXXXXX\XXXXXXXX\data\", so only the file name
                 ' remains.
                 newfile1 = newfile1.Remove(0, strNAND_dir.Length + 30)
-                fiFile = New FileInfo(newfile1)
                 If IO.File.Exists(newfilepath & "\" & newfile1) = False Then
-                    IO.File.Copy(newfile2, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & fiFile.ToString)
+                    IO.File.Copy(proc, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & newfile1)
                     If rad113.Checked = True Then
                         ' Each index entry is the source path with the dump root cut off,
                         ' backslashes turned into forward slashes, and a line feed at the end.
-                        w.Write(asciiEnc.GetBytes(folderfiles(Abyte).ToString.Remove(0, strNAND_dir.Length).Replace("\", "/") & Chr(10)))
+                        w.Write(asciiEnc.GetBytes(folderfiles(Abyte).Remove(0, strNAND_dir.Length).Replace("\", "/") & Chr(10)))
 
                     End If
                     Abyte = Abyte + 1
@@ -204,17 +199,14 @@ nextone:
             Abyte = 0
             For Each proc In nocopyfiles
                 Dim newfile1 As String = proc
-                Dim newfile2 As String = proc
-                Dim fiFile As FileInfo
                 ' 37 adds the 7 characters of "nocopy\" to the 30 above.
                 newfile1 = newfile1.Remove(0, strNAND_dir.Length + 37)
-                fiFile = New FileInfo(newfile1)
                 If IO.File.Exists(newfilepath & "\nocopy\" & newfile1) = False Then
                     ' The nocopy subfolder is created only when there is a file to put in it.
                     IO.Directory.CreateDirectory(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy")
-                    IO.File.Copy(newfile2, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy\" & fiFile.ToString)
+                    IO.File.Copy(proc, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy\" & newfile1)
                     If rad113.Checked = True Then
-                        w.Write(asciiEnc.GetBytes(nocopyfiles(Abyte).ToString.Remove(0, strNAND_dir.Length).Replace("\", "/") & Chr(10)))
+                        w.Write(asciiEnc.GetBytes(nocopyfiles(Abyte).Remove(0, strNAND_dir.Length).Replace("\", "/") & Chr(10)))
                     End If
                     Abyte = Abyte + 1
                 End If
@@ -365,8 +357,7 @@ failed:
                     ProgressBar1.Maximum = folders.Length
                     ' 16 is the length of "\title\XXXXXXXX\", leaving the eight-character title
                     ' folder name.
-                    GameFolder = folder.ToUpper().Remove(0, strNAND_dir.Length + 16)
-                    strGameFolder = GameFolder
+                    strGameFolder = folder.ToUpper().Remove(0, strNAND_dir.Length + 16)
                     translate(strGameFolder)
                     ProgressBar1.PerformStep()
                 Next
