@@ -183,7 +183,7 @@ nextone:
                     If rad113.Checked = True Then
                         ' Each index entry is the source path with the dump root cut off,
                         ' backslashes turned into forward slashes, and a line feed at the end.
-                        w.Write(asciiEnc.GetBytes(folderfiles(Abyte).Remove(0, strNAND_dir.Length).Replace("\", "/") & Chr(10)))
+                        w.Write(asciiEnc.GetBytes(folderfiles(Abyte).Remove(0, strNAND_dir.Length).Replace("\", "/") & vbLf))
 
                     End If
                     Abyte = Abyte + 1
@@ -206,7 +206,7 @@ nextone:
                     IO.Directory.CreateDirectory(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy")
                     IO.File.Copy(proc, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy\" & newfile1)
                     If rad113.Checked = True Then
-                        w.Write(asciiEnc.GetBytes(nocopyfiles(Abyte).Remove(0, strNAND_dir.Length).Replace("\", "/") & Chr(10)))
+                        w.Write(asciiEnc.GetBytes(nocopyfiles(Abyte).Remove(0, strNAND_dir.Length).Replace("\", "/") & vbLf))
                     End If
                     Abyte = Abyte + 1
                 End If
