@@ -137,11 +137,11 @@ nextone:
         Dim dirContent As DirectoryInfo
         Dim folderfiles() As String
         Dim nocopyfiles() As String
-        Dim Abyte As Integer
+        Dim intFile As Integer
         Dim w As BinaryWriter
         Dim asciiEnc As ASCIIEncoding
 
-        Abyte = 0
+        intFile = 0
         ' Errors are skipped up to the listing of the dump's files. When the nocopy folder is
         ' absent, GetFiles fails, and its loop is guarded by dirNoCopy.Exists.
         On Error Resume Next
@@ -172,21 +172,21 @@ nextone:
         w = New BinaryWriter(objFS)
 
         If dirData.Exists = True Then
-            Abyte = 0
-            For Each proc In folderfiles
-                Dim newfile1 As String = proc
+            intFile = 0
+            For Each filepath In folderfiles
+                Dim filename As String = filepath
                 ' 30 is the length of "\title\XXXXXXXX\XXXXXXXX\data\", so only the file name
                 ' remains.
-                newfile1 = newfile1.Remove(0, strNAND_dir.Length + 30)
-                If IO.File.Exists(newfilepath & "\" & newfile1) = False Then
-                    IO.File.Copy(proc, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & newfile1)
+                filename = filename.Remove(0, strNAND_dir.Length + 30)
+                If IO.File.Exists(newfilepath & "\" & filename) = False Then
+                    IO.File.Copy(filepath, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\" & filename)
                     If rad113.Checked = True Then
                         ' Each index entry is the source path with the dump root cut off,
                         ' backslashes turned into forward slashes, and a line feed at the end.
-                        w.Write(asciiEnc.GetBytes(folderfiles(Abyte).Remove(0, strNAND_dir.Length).Replace("\", "/") & vbLf))
+                        w.Write(asciiEnc.GetBytes(folderfiles(intFile).Remove(0, strNAND_dir.Length).Replace("\", "/") & vbLf))
 
                     End If
-                    Abyte = Abyte + 1
+                    intFile = intFile + 1
 
                 End If
 
@@ -196,19 +196,19 @@ nextone:
         End If
 
         If dirNoCopy.Exists = True Then
-            Abyte = 0
-            For Each proc In nocopyfiles
-                Dim newfile1 As String = proc
+            intFile = 0
+            For Each filepath In nocopyfiles
+                Dim filename As String = filepath
                 ' 37 adds the 7 characters of "nocopy\" to the 30 above.
-                newfile1 = newfile1.Remove(0, strNAND_dir.Length + 37)
-                If IO.File.Exists(newfilepath & "\nocopy\" & newfile1) = False Then
+                filename = filename.Remove(0, strNAND_dir.Length + 37)
+                If IO.File.Exists(newfilepath & "\nocopy\" & filename) = False Then
                     ' The nocopy subfolder is created only when there is a file to put in it.
                     IO.Directory.CreateDirectory(strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy")
-                    IO.File.Copy(proc, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy\" & newfile1)
+                    IO.File.Copy(filepath, strSaves_Dir & "gamesaves\" & strSaveFolder & strRestore & "\nocopy\" & filename)
                     If rad113.Checked = True Then
-                        w.Write(asciiEnc.GetBytes(nocopyfiles(Abyte).Remove(0, strNAND_dir.Length).Replace("\", "/") & vbLf))
+                        w.Write(asciiEnc.GetBytes(nocopyfiles(intFile).Remove(0, strNAND_dir.Length).Replace("\", "/") & vbLf))
                     End If
-                    Abyte = Abyte + 1
+                    intFile = intFile + 1
                 End If
             Next
 
